@@ -1,0 +1,74 @@
+Imports Outlook = Microsoft.Office.Interop.Outlook
+Imports Office = Microsoft.Office.Core
+Imports System.IO
+Imports OutlookAddIn1.com.beltavo.apisoap
+Imports System
+Imports System.Windows.Forms
+
+Partial Public Class ThisAddIn
+
+    Dim WithEvents explorers As Outlook.Explorers
+    Private _ribbon As RibbonSendQuiz
+    Private _explorer As Outlook.Explorer
+    Private _item As Outlook.MailItem
+    Private _inspector As Outlook.Inspector
+    Public Shared userDetails As UserRegistration
+    Public flag_SignedIn As Boolean
+    Public flag_Connected As Boolean
+
+    Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
+        _ribbon = RibbonSendQuiz.Create()
+        Return _ribbon
+    End Function
+
+#Region "Helpers"
+    Public Function CurrentUserName() As String
+
+        'Returns the current Outlook user name.
+        Try
+            CurrentUserName = Me.Application.Session.CurrentUser.Name
+        Catch ex As Exception
+            Throw
+        End Try
+    End Function
+#End Region
+
+    Private Sub ThisAddIn_Startup() Handles Me.Startup
+        Try
+            explorers = Me.Application.Explorers
+            Common.flag_AddInStart = True
+            flag_SignedIn = False
+            flag_Connected = True
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Beltavo Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        End Try
+    End Sub
+
+    Private Sub ThisAddIn_Shutdown() Handles Me.Shutdown
+        '' Note: Outlook no longer raises this event. If you have code that 
+        ''    must run when Outlook shuts down, see http://go.microsoft.com/fwlink/?LinkId=506785
+
+    End Sub
+
+    Protected Overrides Sub Finalize()
+        MyBase.Finalize()
+        Common.flag_AddInStart = False
+        flag_SignedIn = False
+        _ribbon = Nothing
+    End Sub
+
+    ''' <summary>
+    '''    Initializes the explorer object when the user views 
+    '''    the folder from where the new item will be retrieved.
+    ''' </summary>
+    ''' <param name="Explorer"></param>
+    Private Sub explorers_NewExplorer(ByVal Explorer As Outlook.Explorer) Handles explorers.NewExplorer
+        Try
+            Dim explInactiveExplorer As Outlook.Folder
+            _explorer = Explorer
+            explInactiveExplorer = _explorer.CurrentFolder
+        Catch ex As Exception
+            Throw
+        End Try
+    End Sub
+End Class
