@@ -5,6 +5,7 @@ Option Explicit On
 <System.CodeDom.Compiler.GeneratedCode("Microsoft.VisualStudio.Tools.Office.ProgrammingModel.dll", "12.0.0.0")> _
 Partial Friend NotInheritable Class Globals
 
+    Private Shared _ThisAddIn As ThisAddIn
     Private Shared _factory As Microsoft.Office.Tools.Outlook.Factory
     Private Shared _ThisRibbonCollection As ThisRibbonCollection
     Private Shared _ThisFormRegionCollection As ThisFormRegionCollection

@@ -1,6 +1,7 @@
 Option Strict On
 Option Explicit On
 
+Namespace My
 
 <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "12.0.0.0"),  _
@@ -72,8 +73,6 @@ Partial Friend NotInheritable Class MySettings
         End Get
     End Property
 End Class
-
-Namespace My
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -81,9 +80,9 @@ Namespace My
     Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
-        Friend ReadOnly Property Settings() As Global.OutlookAddIn1.MySettings
+        Friend ReadOnly Property Settings() As Global.OutlookAddIn1.My.MySettings
             Get
-                Return Global.OutlookAddIn1.MySettings.Default
+                Return Global.OutlookAddIn1.My.MySettings.Default
             End Get
         End Property
     End Module

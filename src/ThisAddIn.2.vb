@@ -47,18 +47,6 @@ Partial Public NotInheritable Class ThisAddIn
 
 #End Region
 
-#Region "Shutdown"
-
-    Private Sub ThisAddIn_Shutdown() Handles Me.Shutdown
-        Try
-
-        Catch ex As Exception
-            Throw ex
-        End Try
-    End Sub
-
-#End Region
-
 #Region "Outlook Add-In Code"
 
 

@@ -15,6 +15,7 @@ Partial Public Class ThisAddIn
     Public Shared userDetails As UserRegistration
     Public flag_SignedIn As Boolean
     Public flag_Connected As Boolean
+    Dim flag_Credentials As Boolean
 
     Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
         _ribbon = RibbonSendQuiz.Create()

@@ -284,6 +284,49 @@ Public Class WebServiceOperations
 
 
     ''' <summary>
+    ''' Returns pairs of RegionsTimeZonesId and DisplayName, and hands back through selectedItem the
+    ''' pair of the zone the service marks as the user's default. The result is Nothing when offline.
+    ''' </summary>
+    Shared Function getTimeZones(UserCredentialObj As UserCredential, ByRef selectedItem As KeyValuePair(Of String, String)) As List(Of KeyValuePair(Of String, String))
+
+        Dim lstTimeZones As New List(Of KeyValuePair(Of String, String))
+
+        Try
+
+            Dim objService As New com.beltavo.SalesEnablement.SalesEnablement
+            Dim objTimeZones As com.beltavo.SalesEnablement.RegionsTimeZones() = objService.getTimeZones(UserCredentialObj)
+
+            If objTimeZones IsNot Nothing Then
+
+                For i As Integer = 0 To objTimeZones.Length - 1
+
+                    Dim kvpTimeZone As New KeyValuePair(Of String, String)(Convert.ToString(objTimeZones(i).RegionsTimeZonesId), objTimeZones(i).DisplayName)
+                    lstTimeZones.Add(kvpTimeZone)
+                    If objTimeZones(i)._userDefault = "true" Then selectedItem = kvpTimeZone
+
+                Next
+
+            End If
+
+            Return lstTimeZones
+
+        Catch ex As Exception
+
+            If (ex.Message.ToLower = "The remote name could not be resolved: 'apisoap.salesservice.example'".ToLower) Then
+
+                Return Nothing
+
+            Else
+
+                Throw ex
+
+            End If
+
+        End Try
+
+    End Function
+
+    ''' <summary>
     ''' Unlike the other insert calls, a valid request returns the response URL, and only an invalid
     ''' one returns RequestMessage.
     ''' </summary>
