@@ -40,6 +40,9 @@ Partial Public Class ThisAddIn
             Common.flag_AddInStart = True
             flag_SignedIn = False
             flag_Connected = True
+            Dim objUserControl As New MyUserControl()
+            myCustomTaskPane = Me.CustomTaskPanes.Add(objUserControl, "Beltavo")
+            objUserControl.SetControl(myCustomTaskPane)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Beltavo Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
@@ -49,6 +52,13 @@ Partial Public Class ThisAddIn
         '' Note: Outlook no longer raises this event. If you have code that 
         ''    must run when Outlook shuts down, see http://go.microsoft.com/fwlink/?LinkId=506785
 
+    End Sub
+
+    ''' <summary>
+    '''    Start-up is over once the user opens the pane, so it loads its page.
+    ''' </summary>
+    Private Sub myCustomTaskPane_VisibleChanged(sender As Object, e As EventArgs) Handles myCustomTaskPane.VisibleChanged
+        Common.flag_AddInStart = False
     End Sub
 
     Protected Overrides Sub Finalize()
