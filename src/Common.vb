@@ -281,6 +281,45 @@ Friend NotInheritable Class Common
         End Try
     End Function
 
+    ''' <summary>
+    '''     The getCurrentComposeRecipientEmailID() sub returns the first To recipient of the mail being written.
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Shared Function getCurrentComposeRecipientEmailID() As String
+        Dim objMailItem As Outlook.MailItem = Nothing
+        Dim strEmailID As String = String.Empty
+        Try
+            objMailItem = TryCast(Globals.ThisAddIn.Application.ActiveInspector().CurrentItem, Outlook.MailItem)
+            If objMailItem IsNot Nothing Then
+                For Each recipient As KeyValuePair(Of String, String) In GetAllRecipients(objMailItem)
+                    If recipient.Key = [Enum].GetName(GetType(Outlook.OlMailRecipientType), Outlook.OlMailRecipientType.olTo) Then
+                        strEmailID = recipient.Value
+                        Exit For
+                    End If
+                Next
+            End If
+            Return strEmailID
+        Catch exception As System.Exception
+            Throw exception
+        End Try
+    End Function
+
+    ''' <summary>
+    '''     The insertIntoCurrentEmail() sub puts the HTML into the mail being written, before its first "</body>".
+    ''' </summary>
+    ''' <param name="strHTML"></param>
+    ''' <remarks></remarks>
+    Public Shared Sub insertIntoCurrentEmail(ByVal strHTML As String)
+        Dim objMailItem As Outlook.MailItem = Nothing
+        Try
+            objMailItem = Globals.ThisAddIn.Application.ActiveInspector().CurrentItem
+            objMailItem.HTMLBody = Replace(objMailItem.HTMLBody, "</body>", strHTML + "</body>", , 1, vbTextCompare)
+        Catch exception As System.Exception
+            Throw exception
+        End Try
+    End Sub
+
     Public Shared Function GetSMTPAddressForRecipients(ByVal objMailItem As Outlook.MailItem, ByVal RecipientType As Outlook.OlMailRecipientType) As List(Of String)
         Dim oPA As Outlook.PropertyAccessor
         Dim oRecips As Outlook.Recipients

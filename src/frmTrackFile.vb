@@ -86,6 +86,94 @@ Partial Public Class frmTrackFile
     End Sub
 #End Region ' End Constructor
 
+#Region "Form Events"
+
+    ''' <summary>
+    ''' Prefills the email box, records the designed sizes that the layout code resizes from, and
+    ''' starts Allow PDF Download from the saved setting.
+    ''' </summary>
+    Private Sub frmTrackFile_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            txtEmailID.Text = getCurrentComposeRecipientEmailID()
+            frmWidth = Me.Width
+            frmHeight = Me.Height
+            pnlParentWidth = pnlParent.Width
+            pnlParentHeight = pnlParent.Height
+            chkAllowDownload.Checked = getApplicationSettings().PDFDownload
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sends the chosen PDF, from disk or from the library, as a campaign for the email address and
+    ''' puts the tracked link into the mail being written.
+    ''' </summary>
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim flag As Boolean
+        Dim strMessage As String = String.Empty
+        Try
+            If CheckCredentialDetails() = False Then
+                MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
+                Dim frmLogin As New frmLoginCredentials
+                frmLogin.ShowDialog()
+            End If
+
+            strTexttoDisplay = Convert.ToString(txtTexttoDisplay.Text).Trim
+            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            flag_AllowDownload = chkAllowDownload.Checked
+            If cmbPDFLocation.SelectedIndex = 0 Then
+                strFilePath = Convert.ToString(txtFilePath.Text).Trim
+                strFileName = Path.GetFileName(strFilePath)
+                strFileExtension = Path.GetExtension(strFilePath)
+                strAssetName = Convert.ToString(txtDocumentName.Text).Trim
+            Else
+                strAssetID = Convert.ToString(cmbAsset.SelectedValue).Trim
+                strAssetName = Convert.ToString(cmbAsset.Text).Trim
+            End If
+
+            If CheckUIFieldData() AndAlso GetCredentialDetails(strUserID, strPassword) Then
+                Dim objMailItem As Microsoft.Office.Interop.Outlook.MailItem = Globals.ThisAddIn.Application.ActiveInspector().CurrentItem
+                objMailItem.Save()
+
+                Dim objCredential As New UserCredential
+                objCredential.UserName = strUserID
+                objCredential.Password = strPassword
+                Dim objQuickCampaign As New QuickCampaign
+                objQuickCampaign.AssetType = [Enum].GetName(GetType(WebServiceOperations.AssetType), WebServiceOperations.AssetType.PDF)
+                objQuickCampaign.AssetName = strAssetName
+                objQuickCampaign.PDFName = strFileName
+                objQuickCampaign.AllowDownload = Convert.ToString(flag_AllowDownload)
+                objQuickCampaign.EmailAddress = strEmailID
+                objQuickCampaign.Subject = objMailItem.Subject
+                objQuickCampaign.ExternalEmailId = objMailItem.EntryID
+                objQuickCampaign.EmailClient = "Outlook"
+                objQuickCampaign.EmailClientVersion = GetAppVersion()
+
+                lblProgressStatus.Visible = True
+                If cmbPDFLocation.SelectedIndex = 0 Then
+                    strMessage = WebServiceOperations.getQuickSalesCampaignforPDFFile(objCredential, objQuickCampaign, strFilePath, flag)
+                Else
+                    objQuickCampaign.AssetUrlId = strAssetID
+                    strMessage = WebServiceOperations.getCampaignFromLibrary(objCredential, objQuickCampaign, flag)
+                End If
+                lblProgressStatus.Visible = False
+
+                If flag Then
+                    insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strMessage, Net.WebUtility.HtmlEncode(strTexttoDisplay)))
+                    Me.Close()
+                ElseIf Not String.IsNullOrEmpty(strMessage) Then
+                    MessageBox.Show(strMessage, My.MySettings.Default.strMessageCaption)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
+        End Try
+    End Sub
+
+#End Region
+
 #Region "Function For File"
     Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         Try
@@ -308,6 +396,27 @@ Partial Public Class frmTrackFile
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Clears the inputs of the source just left: the library choice when back on My PC, the file
+    ''' and document name when on the PDF Library.
+    ''' </summary>
+    Private Sub setDefaultValue()
+        Try
+            If cmbPDFLocation.SelectedIndex = 0 Then
+                If cmbAsset.Items.Count > 0 Then cmbAsset.SelectedIndex = 0
+                strAssetID = String.Empty
+                strAssetName = String.Empty
+            Else
+                txtFilePath.Text = String.Empty
+                txtDocumentName.Text = String.Empty
+                strFilePath = String.Empty
+                strFileName = String.Empty
+                strFileExtension = String.Empty
+            End If
+        Catch ex As Exception
+            Throw ex
         End Try
     End Sub
 #End Region

@@ -27,6 +27,68 @@ Public Class frmTrackLink
         AddHandler btnSave.Click, AddressOf btnSave_Click
     End Sub
 
+    ''' <summary>
+    ''' Prefills the email box with the first To recipient of the mail being written.
+    ''' </summary>
+    Private Sub frmTrackLink_Load(sender As Object, e As EventArgs)
+        Try
+            txtEmailID.Text = Common.getCurrentComposeRecipientEmailID()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Asks the service for a click-tracking address of the destination and puts a link with the text
+    ''' to display and that address into the mail being written.
+    ''' </summary>
+    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+        Dim bClientSide As Boolean
+        Try
+            If Not Common.CheckCredentialDetails() Then
+                MessageBox.Show("Beltavo credentials are required.", My.Settings.strMessageCaption)
+                Dim objfrmLoginCredentials As New frmLoginCredentials
+                objfrmLoginCredentials.ShowDialog()
+            End If
+
+            strTextToDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
+            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            strDestinationURL = Convert.ToString(txtURL.Text).Trim
+
+            If ValidateUIFieldData() AndAlso CheckURLParameter() AndAlso Common.GetCredentialDetails(strUserID, strPassword) Then
+                Dim objMailItem As Microsoft.Office.Interop.Outlook.MailItem = Globals.ThisAddIn.Application.ActiveInspector().CurrentItem
+                ' Saving gives the mail the EntryID that the send handler records too.
+                objMailItem.Save()
+
+                Dim objCredential As New com.beltavo.SalesEnablement.UserCredential
+                objCredential.UserName = strUserID
+                objCredential.Password = strPassword
+                Dim objEmail As New com.beltavo.SalesEnablement.Email
+                objEmail.TransactionType = [Enum].GetName(GetType(WebServiceOperations.TransactionType), WebServiceOperations.TransactionType.Click)
+                objEmail.RedirectURL = strDestinationURL
+                objEmail.SubjectLine = objMailItem.Subject
+                objEmail.ExternalEmailId = objMailItem.EntryID
+                objEmail.EmailAddress = strEmailID
+                objEmail.EmailClient = "Outlook"
+                objEmail.EmailClientVersion = Common.GetAppVersion()
+
+                lblProgressStatus.Visible = True
+                strURL = WebServiceOperations.insertEmail(objCredential, objEmail, bClientSide)
+                lblProgressStatus.Visible = False
+
+                If bClientSide Then
+                    Common.insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strURL, Net.WebUtility.HtmlEncode(strTextToDisplay)))
+                    Me.Close()
+                ElseIf Not String.IsNullOrEmpty(strURL) Then
+                    MessageBox.Show(strURL, My.Settings.strMessageCaption)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
+        End Try
+    End Sub
+
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
         Try

@@ -64,6 +64,100 @@ Public Class frmTrackYouTube
         AddHandler btnSave.Click, AddressOf btnSave_Click
     End Sub
 
+    ''' <summary>
+    ''' Prefills the email box with the first To recipient of the mail being written.
+    ''' </summary>
+    Private Sub frmTrackYouTube_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Try
+            txtEmailID.Text = getCurrentComposeRecipientEmailID()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sends the video, a typed link or a library video, as a campaign for the email address and
+    ''' puts the tracked link into the mail being written.
+    ''' </summary>
+    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+        Dim flag As Boolean
+        Dim strMessage As String = String.Empty
+        Try
+            If CheckCredentialDetails() = False Then
+                MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
+                Dim frm As New frmLoginCredentials()
+                frm.ShowDialog()
+            End If
+
+            strTexttoDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
+            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            If cmbYouTubeLocation.SelectedIndex = 0 Then
+                strURL = Convert.ToString(txtURL.Text).Trim
+                strAssetName = Convert.ToString(txtVideoName.Text).Trim
+            Else
+                strAssetID = Convert.ToString(cmbAsset.SelectedValue).Trim
+                strAssetName = Convert.ToString(cmbAsset.Text).Trim
+            End If
+
+            If CheckUIFieldData() AndAlso GetCredentialDetails(strUserID, strPassword) Then
+                Dim objMailItem As Microsoft.Office.Interop.Outlook.MailItem = Globals.ThisAddIn.Application.ActiveInspector().CurrentItem
+                objMailItem.Save()
+
+                Dim uc As New UserCredential()
+                uc.UserName = strUserID
+                uc.Password = strPassword
+                Dim objQuickCampaign As New QuickCampaign()
+                objQuickCampaign.AssetType = [Enum].GetName(GetType(WebServiceOperations.AssetType), WebServiceOperations.AssetType.YouTube)
+                objQuickCampaign.AssetName = strAssetName
+                objQuickCampaign.EmailAddress = strEmailID
+                objQuickCampaign.Subject = objMailItem.Subject
+                objQuickCampaign.ExternalEmailId = objMailItem.EntryID
+                objQuickCampaign.EmailClient = "Outlook"
+                objQuickCampaign.EmailClientVersion = GetAppVersion()
+
+                lblProgressStatus.Visible = True
+                If cmbYouTubeLocation.SelectedIndex = 0 Then
+                    objQuickCampaign.WebLink = strURL
+                    strMessage = WebServiceOperations.getQuickSalesCampaignforYouTube(uc, objQuickCampaign, flag)
+                Else
+                    objQuickCampaign.AssetUrlId = strAssetID
+                    strMessage = WebServiceOperations.getCampaignFromLibrary(uc, objQuickCampaign, flag)
+                End If
+                lblProgressStatus.Visible = False
+
+                If flag Then
+                    insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strMessage, Net.WebUtility.HtmlEncode(strTexttoDisplay)))
+                    Me.Close()
+                ElseIf Not String.IsNullOrEmpty(strMessage) Then
+                    MessageBox.Show(strMessage, My.MySettings.Default.strMessageCaption)
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Clears the inputs of the source just left: the library choice when back on the link, the link
+    ''' and video name when on the library.
+    ''' </summary>
+    Private Sub setDefaultValue()
+        Try
+            If cmbYouTubeLocation.SelectedIndex = 0 Then
+                If cmbAsset.Items.Count > 0 Then cmbAsset.SelectedIndex = 0
+                strAssetID = String.Empty
+                strAssetName = String.Empty
+            Else
+                txtURL.Text = String.Empty
+                txtVideoName.Text = String.Empty
+                strURL = String.Empty
+            End If
+        Catch ex As Exception
+            Throw ex
+        End Try
+    End Sub
+
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
         Try
             Me.Close()

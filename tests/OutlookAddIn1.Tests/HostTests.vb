@@ -35,14 +35,6 @@ Public Class HostTests
                End Sub)
     End Sub
 
-    Private Shared Function Compose(recipients As String, body As String) As OutlookHost.ComposeWindow
-        Dim window = TestHost.Window.NewEmail()
-        window.ToBox.Text = recipients
-        window.SubjectBox.Text = "Proposal"
-        window.BodyBox.Text = "<html><body>" & body & "</body></html>"
-        Return window
-    End Function
-
     <Fact>
     Public Sub SendWithTrackOpenInsertsTheTrackingImage()
         UI.Run(Sub()

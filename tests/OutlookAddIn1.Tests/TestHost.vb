@@ -42,3 +42,20 @@ Public Module TestHost
         Return CType(target.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(target), T)
     End Function
 End Module
+
+''' <summary>Helpers for the add-in's dialogs.</summary>
+Public Module DialogHelpers
+    ''' <summary>Raises a control's MouseClick, as a click of the user does.</summary>
+    Public Sub MouseClickOn(control As Control)
+        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+    End Sub
+
+    ''' <summary>Opens a compose window to the given recipients, as the user fills it in.</summary>
+    Public Function Compose(recipients As String, body As String, Optional subject As String = "Proposal") As OutlookHost.ComposeWindow
+        Dim window = TestHost.Window.NewEmail()
+        window.ToBox.Text = recipients
+        window.SubjectBox.Text = subject
+        window.BodyBox.Text = "<html><body>" & body & "</body></html>"
+        Return window
+    End Function
+End Module

@@ -84,7 +84,11 @@ Public Module UI
             Dim nextStep = steps.Dequeue()
             handled.Add(form)
             waitingSince = Date.MaxValue
-            form.BeginInvoke(Sub() nextStep.Answer(form))
+            ' Once its answer has run, a dialog that stays open can take the next step.
+            form.BeginInvoke(Sub()
+                                 nextStep.Answer(form)
+                                 handled.Remove(form)
+                             End Sub)
         ElseIf waitingSince = Date.MaxValue Then
             waitingSince = Date.Now
         ElseIf Date.Now - waitingSince > TimeSpan.FromSeconds(5) Then
