@@ -30,6 +30,8 @@ Public Class HostTests
                    Assert.True(pane.Control.Visible)
                    Application.DoEvents()
                    Assert.Contains("Token=pane-token&Source=Outlook&Location=OutlookActivity", TestHost.Field(Of String)(pane.Control, "strURL"))
+                   CType(pane.Control, MyUserControl).tabBeltavo.SelectedIndex = 1
+                   Assert.Contains("Token=pane-token&Source=Outlook&Location=OutlookCRM", TestHost.Field(Of String)(pane.Control, "strURL"))
                    TestHost.Click(TestHost.Window.Ribbon, "btnBeltavoPanel")
                    Assert.False(pane.Visible)
                End Sub)
