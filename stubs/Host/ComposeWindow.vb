@@ -18,7 +18,7 @@ Public Class ComposeWindow
         Me.Host = host
         Me.Mail = mail
         Text = "Untitled - Message (HTML)"
-        Size = New Size(800, 560)
+        Size = New Size(1000, 560)
         BodyBox.Text = mail.HTMLBody
 
         host.Application.ShowInspector(mail)
