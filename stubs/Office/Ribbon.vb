@@ -49,7 +49,6 @@ Namespace Microsoft.Office.Tools.Ribbon
         Inherits Component
         Public Property Name As String = String.Empty
         Public Property Label As String = String.Empty
-        Public Property Visible As Boolean = True
 
         Public Sub SuspendLayout()
         End Sub

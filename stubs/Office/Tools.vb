@@ -11,12 +11,10 @@ Namespace Microsoft.Office.Tools
     Public Class CustomTaskPane
         Public Event VisibleChanged As EventHandler
         Public ReadOnly Property Control As UserControl
-        Public ReadOnly Property Title As String
         Private _visible As Boolean
 
-        Public Sub New(ByVal control As UserControl, ByVal title As String)
+        Public Sub New(ByVal control As UserControl)
             Me.Control = control
-            Me.Title = title
         End Sub
 
         ''' <summary>The width of the pane is the width of its control.</summary>
@@ -44,12 +42,12 @@ Namespace Microsoft.Office.Tools
     End Class
 
     Public Class CustomTaskPaneCollection
-        Implements IDisposable, IEnumerable(Of CustomTaskPane)
+        Implements IDisposable
         Private ReadOnly _panes As New List(Of CustomTaskPane)
 
         Public Function Add(ByVal control As UserControl, ByVal title As String) As CustomTaskPane
             control.Visible = False
-            Dim pane As New CustomTaskPane(control, title)
+            Dim pane As New CustomTaskPane(control)
             _panes.Add(pane)
             Return pane
         End Function
@@ -66,14 +64,6 @@ Namespace Microsoft.Office.Tools
             Next
             _panes.Clear()
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator(Of CustomTaskPane) Implements IEnumerable(Of CustomTaskPane).GetEnumerator
-            Return _panes.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _panes.GetEnumerator()
-        End Function
     End Class
 
 End Namespace
