@@ -320,6 +320,16 @@ Friend NotInheritable Class Common
         End Try
     End Sub
 
+    ''' <summary>
+    '''     The insertLinkIntoCurrentEmail() sub puts a link with the text to display into the mail being written.
+    ''' </summary>
+    ''' <param name="strURL"></param>
+    ''' <param name="strTextToDisplay"></param>
+    ''' <remarks></remarks>
+    Public Shared Sub insertLinkIntoCurrentEmail(ByVal strURL As String, ByVal strTextToDisplay As String)
+        insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strURL, Net.WebUtility.HtmlEncode(strTextToDisplay)))
+    End Sub
+
     Public Shared Function GetSMTPAddressForRecipients(ByVal objMailItem As Outlook.MailItem, ByVal RecipientType As Outlook.OlMailRecipientType) As List(Of String)
         Dim oPA As Outlook.PropertyAccessor
         Dim oRecips As Outlook.Recipients

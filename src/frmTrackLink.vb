@@ -77,7 +77,7 @@ Public Class frmTrackLink
                 lblProgressStatus.Visible = False
 
                 If bClientSide Then
-                    Common.insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strURL, Net.WebUtility.HtmlEncode(strTextToDisplay)))
+                    Common.insertLinkIntoCurrentEmail(strURL, strTextToDisplay)
                     Me.Close()
                 ElseIf Not String.IsNullOrEmpty(strURL) Then
                     MessageBox.Show(strURL, My.Settings.strMessageCaption)

@@ -126,7 +126,7 @@ Public Class frmTrackYouTube
                 lblProgressStatus.Visible = False
 
                 If flag Then
-                    insertIntoCurrentEmail(String.Format("<a href='{0}'>{1}</a>", strMessage, Net.WebUtility.HtmlEncode(strTexttoDisplay)))
+                    insertLinkIntoCurrentEmail(strMessage, strTexttoDisplay)
                     Me.Close()
                 ElseIf Not String.IsNullOrEmpty(strMessage) Then
                     MessageBox.Show(strMessage, My.MySettings.Default.strMessageCaption)
