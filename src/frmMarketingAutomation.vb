@@ -157,7 +157,7 @@ Public Class frmMarketingAutomation
     ''' <summary>
     ''' click on ComboBox to get the list of the Select Nurture
     ''' </summary>    
-    Private Sub cmbSelectNurture_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles cmbSelectNurture.MouseClick
+    Private Sub cmbSelectNurture_MouseClick(sender As Object, e As System.EventArgs) Handles cmbSelectNurture.MouseClick, cmbSelectNurture.Click
         Try
             ' The list is fetched from the service only once. When a fetch shows a message or
             ' returns no items, no data source is bound, the count stays zero, and the next click

@@ -155,7 +155,7 @@ Public Class frmReminders
         End Try
     End Function
 
-    Private Sub cmbTimeZone_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles cmbTimeZone.MouseClick
+    Private Sub cmbTimeZone_MouseClick(sender As Object, e As System.EventArgs) Handles cmbTimeZone.MouseClick, cmbTimeZone.Click
         Try
             ' The list stays empty if credentials were missing or the service returned no zones at
             ' load, so the first click on the box tries again.

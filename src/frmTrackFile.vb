@@ -424,7 +424,7 @@ Partial Public Class frmTrackFile
 #Region "Asset Library"
 
 
-    Private Sub cmbAsset_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmbAsset.MouseClick
+    Private Sub cmbAsset_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAsset.MouseClick, cmbAsset.Click
         Try
 
 

@@ -293,7 +293,7 @@ Public Class frmTrackYouTube
         End Try
     End Sub
 
-    Private Sub cmbAsset_MouseClick(sender As Object, e As MouseEventArgs) Handles cmbAsset.MouseClick
+    Private Sub cmbAsset_MouseClick(sender As Object, e As EventArgs) Handles cmbAsset.MouseClick, cmbAsset.Click
         Try
 
             ' The list is only loaded while empty. A failed or empty load leaves it empty, so the

@@ -40,7 +40,7 @@ Public Class ComposeTests
 
                    UI.Expect(Of frmTrackFile)(Sub(f)
                                                   f.cmbPDFLocation.SelectedIndex = 1
-                                                  MouseClickOn(f.cmbAsset)
+                                                  UserClickOn(f.cmbAsset)
                                                   f.cmbAsset.SelectedValue = "A-2"
                                                   f.txtTexttoDisplay.Text = "prices"
                                                   f.btnSave.PerformClick()
@@ -69,7 +69,7 @@ Public Class ComposeTests
 
                    UI.Expect(Of frmTrackYouTube)(Sub(f)
                                                      f.cmbYouTubeLocation.SelectedIndex = 1
-                                                     MouseClickOn(f.cmbAsset)
+                                                     UserClickOn(f.cmbAsset)
                                                      f.cmbAsset.SelectedValue = "V-1"
                                                      f.txtTextToDisplay.Text = "the tour"
                                                      f.btnSave.PerformClick()

@@ -133,7 +133,7 @@ Public Class ExplorerTests
                    UI.Expect(Of frmMarketingAutomation)(Sub(f)
                                                             Assert.Equal("carla@example.net", f.txtEmailID.Text)
                                                             f.btnSave.PerformClick()
-                                                            MouseClickOn(f.cmbSelectNurture)
+                                                            UserClickOn(f.cmbSelectNurture)
                                                             Assert.Equal("Demo CRM Marketing", f.Text)
                                                             Assert.Equal("Marketing List :", f.lblSelectNurture.Text)
                                                             f.cmbSelectNurture.SelectedValue = "ML-1"

@@ -45,9 +45,9 @@ End Module
 
 ''' <summary>Helpers for the add-in's dialogs.</summary>
 Public Module DialogHelpers
-    ''' <summary>Raises a control's MouseClick, as a click of the user does.</summary>
-    Public Sub MouseClickOn(control As Control)
-        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+    ''' <summary>Raises a control's Click, as Mono does for a click of the user (it never raises MouseClick on a ComboBox).</summary>
+    Public Sub UserClickOn(control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Opens a compose window to the given recipients, as the user fills it in.</summary>

@@ -16,6 +16,7 @@ Public Module UI
     Private ReadOnly handled As New HashSet(Of Form)
     Private ReadOnly invoker As New Lazy(Of Control)(AddressOf StartThread)
     Private waitingSince As Date = Date.MaxValue
+    Private answerFailure As Exception
     ''' <summary>The text of each message box shown, in order; an unexpected one is marked so.</summary>
     Public ReadOnly Messages As New List(Of String)
 
@@ -44,8 +45,10 @@ Public Module UI
         invoker.Value.Invoke(Sub()
                                  steps.Clear()
                                  Messages.Clear()
+                                 answerFailure = Nothing
                                  Try
                                      action()
+                                     If answerFailure IsNot Nothing Then ExceptionDispatchInfo.Capture(answerFailure).Throw()
                                      Assert.True(steps.Count = 0, steps.Count & " expected dialogs did not come; messages: " & String.Join(" | ", Messages))
                                  Catch ex As Exception
                                      failure = ex
@@ -85,8 +88,14 @@ Public Module UI
             handled.Add(form)
             waitingSince = Date.MaxValue
             ' Once its answer has run, a dialog that stays open can take the next step.
+            ' A failed answer closes its dialog, so that the test fails instead of hanging.
             form.BeginInvoke(Sub()
-                                 nextStep.Answer(form)
+                                 Try
+                                     nextStep.Answer(form)
+                                 Catch ex As Exception
+                                     If answerFailure Is Nothing Then answerFailure = ex
+                                     form.Close()
+                                 End Try
                                  handled.Remove(form)
                              End Sub)
         ElseIf waitingSince = Date.MaxValue Then
