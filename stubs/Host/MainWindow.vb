@@ -18,7 +18,6 @@ Public Class MainWindow
 
         Dim pane As Control = host.AddIn.TaskPane.Control
         pane.Dock = DockStyle.Right
-        AddHandler host.AddIn.TaskPane.VisibleChanged, Sub() pane.Visible = host.AddIn.TaskPane.Visible
 
         AddHandler MailList.Format, Sub(sender, e) e.Value = CType(e.ListItem, Outlook.MailItem).SenderEmailAddress & " - " & CType(e.ListItem, Outlook.MailItem).Subject
         MailList.DataSource = host.Inbox.Items

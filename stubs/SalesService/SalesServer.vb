@@ -300,8 +300,4 @@ Public Class SalesServer
         End Select
     End Sub
 
-    Public Sub [Stop]()
-        listener.Close()
-    End Sub
-
 End Class

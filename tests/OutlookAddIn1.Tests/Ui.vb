@@ -48,11 +48,12 @@ Public Module UI
                                  answerFailure = Nothing
                                  Try
                                      action()
-                                     If answerFailure IsNot Nothing Then ExceptionDispatchInfo.Capture(answerFailure).Throw()
                                      Assert.True(steps.Count = 0, steps.Count & " expected dialogs did not come; messages: " & String.Join(" | ", Messages))
                                  Catch ex As Exception
                                      failure = ex
                                  End Try
+                                 ' A failed answer is the cause of whatever failed after it.
+                                 If answerFailure IsNot Nothing Then failure = answerFailure
                              End Sub)
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
