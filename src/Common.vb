@@ -77,7 +77,7 @@ Friend NotInheritable Class Common
     Public Shared Function isValidEmail(ByVal strEmailID As String) As Boolean
         Dim strValidEmailRegEx As String = String.Empty
         Try
-            strValidEmailRegEx = "\w+([-+.']\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*"
+            strValidEmailRegEx = "^\w+([-+.']\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$"
             objRegExp = New Regex(strValidEmailRegEx)
             If (objRegExp.IsMatch(strEmailID)) Then
                 Return True
@@ -100,7 +100,6 @@ Friend NotInheritable Class Common
         Try
             strValidURLRegEx = "http(s)?://([\w-]+\.)+[\w-]+(/[\w- ./?%&=]*)?"
             objRegExp = New Regex(strValidURLRegEx, RegexOptions.IgnoreCase Or RegexOptions.Compiled)
-            objRegExp = New Regex(strValidURLRegEx)
             If (objRegExp.IsMatch(strURL)) Then
                 Return True
             Else
@@ -431,7 +430,6 @@ Friend NotInheritable Class Common
                 If Date.Compare(tokenExpiry, DateTime.Now()) < 0 Or isTokenExpired = True Then
                     Dim ed As New EncryptionDecryption
                     Dim tokenResp As RestTokenResponse
-                    objUserRegistration = New UserRegistration
 
                     tokenResp = WebServiceOperations.getLoginToken(strUserID, strPassword)
                     If Not tokenResp Is Nothing Then

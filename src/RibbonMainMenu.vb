@@ -350,6 +350,7 @@ Public Class RibbonMainMenu
             If rndButtonName.Name = "btnCredentials" Then
                 Dim frmCredentials As frmLoginCredentials = New frmLoginCredentials()
                 frmCredentials.ShowDialog()
+                frmCredentials.Dispose()
             Else
                 flag_Credentials = Common.CheckCredentialDetails()
 
@@ -359,6 +360,7 @@ Public Class RibbonMainMenu
                     ' still saved none, the click ends without doing anything.
                     Dim frmCredentials As frmLoginCredentials = New frmLoginCredentials()
                     frmCredentials.ShowDialog()
+                    frmCredentials.Dispose()
                 End If
 
                 If Common.GetCredentialDetails(strUserID, strPassword) = True Then
@@ -449,26 +451,31 @@ Public Class RibbonMainMenu
                             Case "btnMarketingAutomation"
                                 Dim flash As frmMarketingAutomation = New frmMarketingAutomation()
                                 flash.ShowDialog()
+                                flash.Dispose()
 
                             Case "btnPushEmailtoCRM"
 
                                 Dim flashMapping As frmForwardEmailtoCRM = New frmForwardEmailtoCRM()
                                 flashMapping.ShowDialog()
+                                flashMapping.Dispose()
 
                             Case "btnLead"
 
                                 Dim msgCRMLead As frmLead = New frmLead()
                                 msgCRMLead.ShowDialog()
+                                msgCRMLead.Dispose()
 
                             Case "btnLogCall"
 
                                 Dim msgCRMCalls As frmLogCall = New frmLogCall()
                                 msgCRMCalls.ShowDialog()
+                                msgCRMCalls.Dispose()
 
                             Case "btnTrackSettings"
 
                                 Dim frmSettings As frmSettings = New frmSettings()
                                 frmSettings.ShowDialog()
+                                frmSettings.Dispose()
                             Case "btnBeltavoPanel"
                                 ' Toggles the side panel held by ThisAddIn, so the same item both
                                 ' opens and closes it.
@@ -511,6 +518,7 @@ Public Class RibbonMainMenu
 
             Dim frmReminder As frmReminders = New frmReminders
             frmReminder.ShowDialog()
+            frmReminder.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, MySettings.Default.strErrorMessageCaption)
 

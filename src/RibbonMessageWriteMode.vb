@@ -37,6 +37,7 @@ Partial Public Class RibbonMessageWriteMode
             ' ShowDialog is modal, so the compose window waits until this form closes.
             Dim objTrackLink = New frmTrackLink()
             objTrackLink.ShowDialog()
+            objTrackLink.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.[Default].strErrorMessageCaption)
         End Try
@@ -46,6 +47,7 @@ Partial Public Class RibbonMessageWriteMode
         Try
             Dim objTrackFile = New frmTrackFile()
             objTrackFile.ShowDialog()
+            objTrackFile.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.[Default].strErrorMessageCaption)
         End Try
@@ -55,6 +57,7 @@ Partial Public Class RibbonMessageWriteMode
         Try
             Dim objTrackYouTube = New frmTrackYouTube()
             objTrackYouTube.ShowDialog()
+            objTrackYouTube.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.[Default].strErrorMessageCaption)
         End Try
@@ -73,6 +76,7 @@ Partial Public Class RibbonMessageWriteMode
         Try
             Dim objTemplate = New frmTemplate()
             objTemplate.ShowDialog()
+            objTemplate.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.[Default].strErrorMessageCaption)
         End Try

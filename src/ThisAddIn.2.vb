@@ -114,6 +114,7 @@ Partial Public NotInheritable Class ThisAddIn
                         Windows.Forms.MessageBox.Show("Beltavo credentials are required.", MySettings.Default.strMessageCaption)
                         Dim objfrmLogin As frmLoginCredentials = New frmLoginCredentials()
                         objfrmLogin.ShowDialog()
+                        objfrmLogin.Dispose()
                     End If
                     ' Credentials are read again whatever the login form did. If they are still
                     ' unavailable, neither tracking nor the CRM push runs, and Cancel is left as
@@ -220,7 +221,8 @@ Partial Public NotInheritable Class ThisAddIn
                                 End If
 
                             End If
-                            If Common.EnableTrackCRM Then
+                            ' A send cancelled by the tracking reply above is not pushed to the CRM.
+                            If Common.EnableTrackCRM AndAlso Not Cancel Then
                                 Dim objEmail As Email = New Email()
                                 objEmail.TransactionType = [Enum].GetName(GetType(WebServiceOperations.TransactionType), WebServiceOperations.TransactionType.Send)
                                 objEmail.RedirectURL = ""

@@ -132,8 +132,8 @@ Public Class WebServiceOperations
             Dim FilepathBin As Byte() = New Byte(Str - 1) {}
 
             fs.Read(FilepathBin, 0, Str)
-            Dim objResponseService As com.beltavo.SalesEnablement.ResponseService = objService.quickSalesCampaign(UserCredentialObj, QuickCampaignObj, FilepathBin)
             fs.Close()
+            Dim objResponseService As com.beltavo.SalesEnablement.ResponseService = objService.quickSalesCampaign(UserCredentialObj, QuickCampaignObj, FilepathBin)
             If objResponseService.validRequest = True Then
 
                 flag = True

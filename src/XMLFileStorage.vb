@@ -22,11 +22,11 @@ Public Class XMLFileStorage
             Dim writer As XmlSerializer = New XmlSerializer(obj.GetType())
 
             ' The StreamWriter creates the file or overwrites an existing one.
-            Dim file As StreamWriter = New StreamWriter(strFilePath)
+            Using file As StreamWriter = New StreamWriter(strFilePath)
 
-            writer.Serialize(file, obj)
+                writer.Serialize(file, obj)
 
-            file.Close()
+            End Using
 
         Catch ex As Exception
 
@@ -47,11 +47,11 @@ Public Class XMLFileStorage
 
             Dim reader As XmlSerializer = New XmlSerializer(objtype)
 
-            Dim file As StreamReader = New StreamReader(strFilePath)
+            Using file As StreamReader = New StreamReader(strFilePath)
 
-            obj = reader.Deserialize(file)
+                obj = reader.Deserialize(file)
 
-            file.Close()
+            End Using
 
             Return obj
 

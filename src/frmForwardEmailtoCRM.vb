@@ -79,6 +79,7 @@ Public Class frmForwardEmailtoCRM
                 MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
                 Dim objfrmLoginCredentials As New OutlookAddIn1.frmLoginCredentials
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
 
             If ValidateUIFieldData() = False Then Exit Sub
@@ -88,14 +89,14 @@ Public Class frmForwardEmailtoCRM
             strEmailID = Convert.ToString(txtEmailID.Text).Trim()
             outApplication = Globals.ThisAddIn.Application
             [nameSpace] = outApplication.Session
+            strMessageBody = Convert.ToString(txtMailBody.Text).Trim()
             ' Only the first selected item is used. If nothing is selected, or it is not a
-            ' MailItem, entry ID, subject and body stay empty and the activity is still sent.
+            ' MailItem, entry ID and subject stay empty and the activity is still sent.
             If outApplication.ActiveExplorer().Selection.Count > 0 Then
                 If TypeOf outApplication.ActiveExplorer().Selection.Item(1) Is Microsoft.Office.Interop.Outlook.MailItem Then
                     email = TryCast(outApplication.ActiveExplorer().Selection.Item(1), Microsoft.Office.Interop.Outlook.MailItem)
                     strEntryID = email.EntryID()
                     strSubject = email.Subject
-                    strMessageBody = Convert.ToString(txtMailBody.Text).Trim()
                 End If
             End If
 
@@ -110,6 +111,7 @@ Public Class frmForwardEmailtoCRM
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.MySettings.Default.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
         End Try
     End Sub
 

@@ -52,6 +52,7 @@ Public Class frmLead
 
                 Dim objfrmCredentials As New frmLoginCredentials
                 objfrmCredentials.ShowDialog()
+                objfrmCredentials.Dispose()
             End If
 
             '##### Check the stored credential values #####

@@ -48,6 +48,7 @@ Public Class frmLogCall
                 ' The dialog is modal, so the credential check on the next step sees whatever the
                 ' user saved here.
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
 
             ' AndAlso keeps the order: stored credentials are read only after the email field
@@ -56,21 +57,20 @@ Public Class frmLogCall
                 strEmailID = Convert.ToString(Me.txtEmailID.Text).Trim()
                 objOutlookApplication = Globals.ThisAddIn.Application
                 objNameSpace = objOutlookApplication.Session ' MAPI NameSpace
+                strBody = Convert.ToString(Me.txtMailBody.Text).Trim()
                 ' Outlook collections are 1-based, so Item(1) is the first selected item. Only
-                ' that item is used, and if it is not a mail item the subject, entry ID and typed
-                ' call details are all sent empty.
+                ' that item is used, and if it is not a mail item the subject and entry ID are
+                ' sent empty.
                 If objOutlookApplication.ActiveExplorer().Selection.Count > 0 AndAlso TypeOf (objOutlookApplication.ActiveExplorer().Selection.Item(1)) Is Outlook.MailItem Then
                     objActiveMailItem = TryCast(objOutlookApplication.ActiveExplorer().Selection.Item(1), Outlook.MailItem)
                     strEntryID = objActiveMailItem.EntryID
                     strSubject = objActiveMailItem.Subject
-                    strBody = Convert.ToString(Me.txtMailBody.Text).Trim()
                 End If
                 ' The web service call below blocks the UI thread, so the label can only show
                 ' because its VisibleChanged handler forces a repaint.
                 lblProgressStatus.Visible = True
                 strMessage = WebServiceOperations.insertCRMActivity(strUserID, strPassword, strEmailID, strSubject, strBody, strEntryID, WebServiceOperations.TaskType.Call)
-                ' If the call throws, this line is skipped and the label stays visible behind the
-                ' error message.
+                ' If the call throws, the Catch below hides the label.
                 lblProgressStatus.Visible = False
                 ' The form closes only when the service returns a non-empty message. An empty
                 ' result leaves the form open with no feedback.
@@ -81,6 +81,7 @@ Public Class frmLogCall
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
         End Try
     End Sub
 

@@ -114,6 +114,7 @@ Public Class frmLoginCredentials
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
         End Try
     End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

@@ -56,6 +56,7 @@ Public Class frmMarketingAutomation
                 ''load the login credentials form
                 Dim showForm As New frmLoginCredentials()
                 showForm.ShowDialog()
+                showForm.Dispose()
             End If
 
             ' The credentials are read again after the login dialog. If they are still missing,
@@ -93,6 +94,7 @@ Public Class frmMarketingAutomation
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
         End Try
     End Sub
 
@@ -195,6 +197,7 @@ Public Class frmMarketingAutomation
                 ''load the login credentials form
                 Dim showForm As New frmLoginCredentials()
                 showForm.ShowDialog()
+                showForm.Dispose()
             End If
 
             '' if user credentials are populated then

@@ -50,6 +50,7 @@ Public Class frmReminders
                 MessageBox.Show("Beltavo credentials are required.", MySettings.Default.strMessageCaption)
                 Dim objfrmLoginCredentials As New frmLoginCredentials
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
             ' ValidateUIFieldData reads the strEmailID field, so it must be assigned before that
             ' call.
@@ -107,6 +108,7 @@ Public Class frmReminders
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, MySettings.Default.strErrorMessageCaption)
+            lblProgressStatus.Visible = False
         End Try
     End Sub
 
@@ -180,6 +182,7 @@ Public Class frmReminders
                 MessageBox.Show("Beltavo credentials are required.", MySettings.Default.strMessageCaption)
                 Dim objfrmLoginCredentials As New frmLoginCredentials
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
             If (Common.GetCredentialDetails(strUserID, strPassword)) Then
                 Dim objCredential As com.beltavo.SalesEnablement.UserCredential = New com.beltavo.SalesEnablement.UserCredential()

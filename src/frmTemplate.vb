@@ -106,6 +106,7 @@ Public Class frmTemplate
                 MessageBox.Show("Beltavo credentials are required.", My.Settings.strMessageCaption)
                 Dim objfrmLoginCredentials As New frmLoginCredentials
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
 
             If GetCredentialDetails(strUserID, strPassword) Then

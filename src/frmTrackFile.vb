@@ -117,6 +117,7 @@ Partial Public Class frmTrackFile
                 MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
                 Dim frmLogin As New frmLoginCredentials
                 frmLogin.ShowDialog()
+                frmLogin.Dispose()
             End If
 
             strTexttoDisplay = Convert.ToString(txtTexttoDisplay.Text).Trim
@@ -286,12 +287,11 @@ Partial Public Class frmTrackFile
                     Return False
                 End If
 
-                Dim file_Size_In_Bytes As Integer = 0
+                Dim file_Size_In_Bytes As Long = 0
                 Dim file_Size_In_MB As Decimal = Decimal.Zero
                 file_Size_In_Bytes = getFileSize(strFilePath)
-                ' Rounded to two places, so 8,650,752 bytes gives 8.25 and is rejected, while a
-                ' file a few KB over 8 MB rounds to 8.00 and passes.
-                file_Size_In_MB = Math.Round((file_Size_In_Bytes / 1024) / 1024, 2)
+                ' Not rounded, so a file even a few bytes over 8 MB is rejected.
+                file_Size_In_MB = (file_Size_In_Bytes / 1024) / 1024
 
                 If file_Size_In_MB > 8 Then
                     MessageBox.Show("Maximum file size allowed is 8 MB.", My.MySettings.Default.strMessageCaption)
@@ -309,13 +309,11 @@ Partial Public Class frmTrackFile
 
     End Function
 
-    Private Function getFileSize(ByVal strFilePath As String) As Integer
-        Dim FileSize As Integer = 0
+    Private Function getFileSize(ByVal strFilePath As String) As Long
+        Dim FileSize As Long = 0
         Try
             Dim objFileInfo = My.Computer.FileSystem.GetFileInfo(strFilePath)
-            ' A file of 2 GiB or more makes CInt throw OverflowException, which propagates to the
-            ' caller.
-            FileSize = CInt(objFileInfo.Length)
+            FileSize = objFileInfo.Length
             Return FileSize
         Catch ex As Exception
             Throw ex
@@ -456,6 +454,7 @@ Partial Public Class frmTrackFile
                 MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
                 Dim frmLogin As New frmLoginCredentials
                 frmLogin.ShowDialog()
+                frmLogin.Dispose()
             End If
 
             If GetCredentialDetails(strUserID, strPassword) Then

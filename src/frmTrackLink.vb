@@ -49,6 +49,7 @@ Public Class frmTrackLink
                 MessageBox.Show("Beltavo credentials are required.", My.Settings.strMessageCaption)
                 Dim objfrmLoginCredentials As New frmLoginCredentials
                 objfrmLoginCredentials.ShowDialog()
+                objfrmLoginCredentials.Dispose()
             End If
 
             strTextToDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
@@ -151,7 +152,7 @@ Public Class frmTrackLink
             End If
 
 
-            If (strDestinationURL.StartsWith("http://") = False) And (strDestinationURL.StartsWith("https://") = False) Then
+            If (strDestinationURL.StartsWith("http://", StringComparison.OrdinalIgnoreCase) = False) And (strDestinationURL.StartsWith("https://", StringComparison.OrdinalIgnoreCase) = False) Then
                 strDestinationURL = "http://" + strDestinationURL
 
             End If

@@ -87,6 +87,7 @@ Public Class frmTrackYouTube
                 MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
                 Dim frm As New frmLoginCredentials()
                 frm.ShowDialog()
+                frm.Dispose()
             End If
 
             strTexttoDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
@@ -230,7 +231,7 @@ Public Class frmTrackYouTube
                     txtURL.Focus()
                     Return False
                 Else
-                    If (Not strURL.StartsWith("https://")) Then
+                    If (Not strURL.StartsWith("https://", StringComparison.OrdinalIgnoreCase)) AndAlso (Not strURL.StartsWith("http://", StringComparison.OrdinalIgnoreCase)) Then
                         strURL = "https://" + strURL
                     End If
 
@@ -321,6 +322,7 @@ Public Class frmTrackYouTube
                 MessageBox.Show("Beltavo credentials are required.", My.MySettings.Default.strMessageCaption)
                 Dim frm As New frmLoginCredentials()
                 frm.ShowDialog()
+                frm.Dispose()
             End If
 
             ' Credentials are read again after the dialog. When that read fails, no request is

@@ -171,6 +171,7 @@ Public Class SalesServer
                 Return Store("Lead " & Trim(lead.FirstName & " " & lead.LastName) & " <" & lead.Email & "> created for " & credential.UserName & ".")
             Case "insertCRMActivity"
                 Dim task As GenericTask = Arg(Of GenericTask)(operation, "GenericTaskObj")
+                Stored.Add(task.TaskType & " notes for " & task.Email & ": " & task.Description)
                 Return Store(task.TaskType & " activity """ & task.Subject & """ logged for " & task.Email & " by " & credential.UserName & ".")
             Case "insertMAPList"
                 Dim entry As MarketingAutomationAddList = Arg(Of MarketingAutomationAddList)(operation, "MarketingAutomationAddListObj")
@@ -215,6 +216,7 @@ Public Class SalesServer
             Case "insertEmail"
                 Dim email As Email = Arg(Of Email)(operation, "EmailObj")
                 If email.TransactionType = "Click" AndAlso String.IsNullOrEmpty(email.RedirectURL) Then Return Response(False, "A click needs a RedirectURL.")
+                If String.IsNullOrEmpty(email.EmailAddress) Then Return Response(False, "Tracking needs the recipient's address.")
                 tracked.Add(New TrackedItem With {.Kind = email.TransactionType, .Email = email})
                 Dim result As ResponseService = Response(True, email.TransactionType & " tracking added for " & email.EmailAddress & ".")
                 result.URL = TrackUrl(tracked.Count)

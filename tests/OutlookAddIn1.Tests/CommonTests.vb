@@ -22,6 +22,13 @@ Public Class CommonTests
         Assert.True(OutlookAddIn1.Common.GetCredentialDetails(user, password))
         Assert.Equal("ann@example.com", user)
         Assert.Equal("s3cret", password)
+
+        ' A damaged file fails to read and is left free for the next save.
+        File.WriteAllText(OutlookAddIn1.Common.GetFilePath(), "not xml")
+        Assert.ThrowsAny(Of Exception)(Function() OutlookAddIn1.Common.GetCredentialDetails(user, password))
+        OutlookAddIn1.Common.SaveCredentialDetails(NewRegistration("bob@example.org", "s3cret"))
+        Assert.True(OutlookAddIn1.Common.GetCredentialDetails(user, password))
+        Assert.Equal("bob@example.org", user)
     End Sub
 
     <Fact>

@@ -59,13 +59,16 @@ Public Class ComposeTests
                    Dim window = Compose("ann@example.com", "Watch")
                    UI.Expect(Of frmTrackYouTube)(Sub(f)
                                                      Assert.Equal("ann@example.com", f.txtEmailID.Text)
-                                                     f.txtURL.Text = "www.youtube.com/watch?v=demo"
+                                                     f.txtURL.Text = "http://www.youtube.com/watch?v=demo"
                                                      f.txtVideoName.Text = "Demo"
                                                      f.txtTextToDisplay.Text = "the demo"
                                                      f.btnSave.PerformClick()
                                                  End Sub)
                    TestHost.Click(window.Ribbon, "btnTrackYouTube")
                    Assert.Matches(String.Format(TrackedLink, "the demo"), window.BodyBox.Text)
+                   Using response = Fetch(Text.RegularExpressions.Regex.Match(window.BodyBox.Text, "href='([^']+)'").Groups(1).Value)
+                       Assert.Equal("http://www.youtube.com/watch?v=demo", response.Headers("Location"))
+                   End Using
 
                    UI.Expect(Of frmTrackYouTube)(Sub(f)
                                                      f.cmbYouTubeLocation.SelectedIndex = 1

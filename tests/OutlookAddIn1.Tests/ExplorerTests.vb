@@ -5,6 +5,15 @@ Public Class ExplorerTests
         TestHost.Window.MailList.SelectedIndex = index
     End Sub
 
+    ''' <summary>Sends the item's dialog with nothing selected in the Explorer, then selects the list's mail again.</summary>
+    Private Shared Sub SendWithNothingSelected(Of T As Form)(button As String, fill As Action(Of T))
+        TestHost.Window.Host.Application.ActiveExplorer().Selection.SetItems()
+        UI.Expect(fill)
+        UI.ExpectMessage()
+        TestHost.Click(TestHost.Window.Ribbon, button)
+        TestHost.Window.Host.SelectMail(TestHost.Window.MailList.SelectedItem)
+    End Sub
+
     Private Shared Function SavedToken() As String
         Dim saved = CType(New XMLFileStorage().ReadFromXMLFile(Common.GetFilePath(), GetType(UserRegistration)), UserRegistration)
         Return New EncryptionDecryption().DecryptData(saved.Token)
@@ -159,6 +168,14 @@ Public Class ExplorerTests
                    UI.ExpectMessage()
                    TestHost.Click(TestHost.Window.Ribbon, "btnPushEmailtoCRM")
                    Assert.Equal("Email activity ""Demo follow-up"" logged for bob.stone@example.org by demo@example.com.", UI.Messages.Single())
+
+                   ' With nothing selected in the Explorer, the typed text is still sent.
+                   SendWithNothingSelected(Of frmForwardEmailtoCRM)("btnPushEmailtoCRM", Sub(f)
+                                                                                             f.txtEmailID.Text = "ann@example.com"
+                                                                                             f.txtMailBody.Text = "Met at the fair"
+                                                                                             f.btnSend.PerformClick()
+                                                                                         End Sub)
+                   Assert.Contains("Email notes for ann@example.com: Met at the fair", Service.Server.Stored)
                End Sub)
     End Sub
 
@@ -175,6 +192,14 @@ Public Class ExplorerTests
                    UI.ExpectMessage()
                    TestHost.Click(TestHost.Window.Ribbon, "btnLogCall")
                    Assert.Equal("Call activity ""Demo follow-up"" logged for bob.stone@example.org by demo@example.com.", UI.Messages.Single())
+
+                   ' With nothing selected in the Explorer, the typed call details are still sent.
+                   SendWithNothingSelected(Of frmLogCall)("btnLogCall", Sub(f)
+                                                                            f.txtEmailID.Text = "ann@example.com"
+                                                                            f.txtMailBody.Text = "Left a voicemail"
+                                                                            f.btnSend.PerformClick()
+                                                                        End Sub)
+                   Assert.Contains("Call notes for ann@example.com: Left a voicemail", Service.Server.Stored)
                End Sub)
     End Sub
 
@@ -218,12 +243,14 @@ Public Class ExplorerTests
                    TestHost.Click(TestHost.Window.Ribbon, "btnLeadCard")
                    Assert.Equal("https://app.example/OAuth.aspx?Token=web-token&Source=Outlook&Location=LeadCard&EmailAddress=ann.lee%40example.com", TestHost.Field(Of String)(ribbon, "strURL"))
 
-                   TestHost.SignIn(token:="expired-token", expiry:=Date.Now.AddMinutes(-1))
+                   TestHost.SignIn(trackOpen:=False, pushToCrm:=True, token:="expired-token", expiry:=Date.Now.AddMinutes(-1))
                    UI.ExpectMessage()
                    TestHost.Click(TestHost.Window.Ribbon, "btnPreferences")
                    Dim fresh As String = SavedToken()
                    Assert.NotEqual("expired-token", fresh)
                    Assert.Equal("https://app.example/OAuth.aspx?Token=" & fresh & "&Source=Outlook&Location=MyAccount", TestHost.Field(Of String)(ribbon, "strURL"))
+                   Dim settings = Common.getApplicationSettings()
+                   Assert.Equal({False, True}, {settings.TrackStatus, settings.PushToCRM})
                End Sub)
     End Sub
 

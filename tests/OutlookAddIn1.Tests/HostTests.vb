@@ -48,6 +48,20 @@ Public Class HostTests
     End Sub
 
     <Fact>
+    Public Sub SendStoppedByTheTrackingServiceIsNotPushedToCrm()
+        UI.Run(Sub()
+                   TestHost.SignIn(trackOpen:=True, pushToCrm:=True)
+                   Dim window = Compose("", "Only Cc", subject:="Cc only")
+                   window.CcBox.Text = "ann@example.com"
+                   UI.ExpectMessage()
+                   Assert.False(window.Send())
+                   Assert.Equal({"Tracking needs the recipient's address."}, UI.Messages)
+                   Assert.DoesNotContain(Service.Server.Stored, Function(line) line.StartsWith("Email ""Cc only"""))
+                   window.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SendWithTrackingOffStripsAnOldImage()
         UI.Run(Sub()
                    TestHost.SignIn(trackOpen:=False)

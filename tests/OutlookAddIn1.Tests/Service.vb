@@ -22,6 +22,13 @@ Public Module Service
         End Get
     End Property
 
+    ''' <summary>Fetches a tracked address without following its redirect.</summary>
+    Public Function Fetch(url As String) As Net.HttpWebResponse
+        Dim request = CType(Net.WebRequest.Create(url), Net.HttpWebRequest)
+        request.AllowAutoRedirect = False
+        Return CType(request.GetResponse(), Net.HttpWebResponse)
+    End Function
+
     Public Function Credential(user As String, password As String) As UserCredential
         Dim unused = Server
         Return New UserCredential With {.UserName = user, .Password = password}

@@ -84,12 +84,6 @@ Public Class ServiceTests
         Assert.Equal(New KeyValuePair(Of String, String)("2", "(UTC-05:00) Eastern Time"), selected)
     End Sub
 
-    Private Shared Function Fetch(url As String) As HttpWebResponse
-        Dim request = CType(WebRequest.Create(url), HttpWebRequest)
-        request.AllowAutoRedirect = False
-        Return CType(request.GetResponse(), HttpWebResponse)
-    End Function
-
     <Fact>
     Public Sub TrackingAddressesAreServed()
         Dim flag As Boolean
