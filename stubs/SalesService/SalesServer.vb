@@ -31,7 +31,6 @@ Public Class SalesServer
     Private ReadOnly accounts As New Dictionary(Of String, Account)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly tracked As New List(Of TrackedItem)
     Private ReadOnly pdfs As New Dictionary(Of String, Byte())
-    Private ReadOnly bodies As New Dictionary(Of String, String)
     ''' <summary>Everything stored by the insert operations, one line each.</summary>
     Public ReadOnly Property Stored As New List(Of String)
 
@@ -223,7 +222,7 @@ Public Class SalesServer
                 Return result
             Case "insertEmailWithBody"
                 Dim email As Email = Arg(Of Email)(operation, "EmailObj")
-                bodies(email.ExternalEmailId) = operation.Element(XName.Get("BodyText", Ns))?.Value
+                Stored.Add("Body of """ & email.SubjectLine & """: " & operation.Element(XName.Get("BodyText", Ns))?.Value)
                 Return Store("Email """ & email.SubjectLine & """ to " & email.EmailAddress & " pushed to CRM with its body for " & credential.UserName & ".")
         End Select
         Throw New ApplicationException("Unknown operation " & name & ".")
