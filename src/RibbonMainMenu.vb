@@ -346,8 +346,8 @@ Public Class RibbonMainMenu
     ''' </summary>
     Private Sub MenuItem_Click(sender As Object, e As EventArgs)
         Try
-            Dim rndButtonName As RibbonButton = DirectCast(sender, RibbonButton)
-            If rndButtonName.Name = "btnCredentials" Then
+            Dim objRibbonButton As RibbonButton = DirectCast(sender, RibbonButton)
+            If objRibbonButton.Name = "btnCredentials" Then
                 Dim frmCredentials As frmLoginCredentials = New frmLoginCredentials()
                 frmCredentials.ShowDialog()
                 frmCredentials.Dispose()
@@ -371,12 +371,12 @@ Public Class RibbonMainMenu
 
                     ' These items open a web page and need a token. Any new web item must be added
                     ' both to this list and to the Select Case below.
-                    If rndButtonName.Name = "btnPreferences" OrElse rndButtonName.Name = "btnMyActivity" OrElse rndButtonName.Name = "btnEmailTemplates" OrElse rndButtonName.Name = "btnManageSubscription" _
-                            OrElse rndButtonName.Name = "btnInviteFriends" OrElse rndButtonName.Name = "btnConfigureCRM" OrElse rndButtonName.Name = "btnFlashReport" OrElse rndButtonName.Name = "btnLeadCard" OrElse rndButtonName.Name = "btnHelp" Then
+                    If objRibbonButton.Name = "btnPreferences" OrElse objRibbonButton.Name = "btnMyActivity" OrElse objRibbonButton.Name = "btnEmailTemplates" OrElse objRibbonButton.Name = "btnManageSubscription" _
+                            OrElse objRibbonButton.Name = "btnInviteFriends" OrElse objRibbonButton.Name = "btnConfigureCRM" OrElse objRibbonButton.Name = "btnFlashReport" OrElse objRibbonButton.Name = "btnLeadCard" OrElse objRibbonButton.Name = "btnHelp" Then
 
                         ' If the token is empty, the web items do nothing and show no message.
                         If String.IsNullOrEmpty(strToken) = False Then
-                            Select Case rndButtonName.Name
+                            Select Case objRibbonButton.Name
                                 Case "btnPreferences"
                                     strURL = "https://app.example/OAuth.aspx?Token=" & strToken & "&Source=Outlook&Location=MyAccount"
                                     ' With a URL as the file name, Process.Start opens the page in
@@ -447,17 +447,17 @@ Public Class RibbonMainMenu
                     Else
                         ' These items open dialogs or toggle the panel, and they do not use the
                         ' token.
-                        Select Case rndButtonName.Name
+                        Select Case objRibbonButton.Name
                             Case "btnMarketingAutomation"
-                                Dim flash As frmMarketingAutomation = New frmMarketingAutomation()
-                                flash.ShowDialog()
-                                flash.Dispose()
+                                Dim frmMarketingList As frmMarketingAutomation = New frmMarketingAutomation()
+                                frmMarketingList.ShowDialog()
+                                frmMarketingList.Dispose()
 
                             Case "btnPushEmailtoCRM"
 
-                                Dim flashMapping As frmForwardEmailtoCRM = New frmForwardEmailtoCRM()
-                                flashMapping.ShowDialog()
-                                flashMapping.Dispose()
+                                Dim frmForwardEmail As frmForwardEmailtoCRM = New frmForwardEmailtoCRM()
+                                frmForwardEmail.ShowDialog()
+                                frmForwardEmail.Dispose()
 
                             Case "btnLead"
 

@@ -152,14 +152,14 @@ Partial Public NotInheritable Class ThisAddIn
                                 apps = Common.getApplicationSettings()
                                 If apps.WarnforRecipients Then
                                     result = "If you send a tracked email to multiple recipients, all activity will be aggregated under the first address in the To... box. To avoid this scenario, please limit the email to a single address (including Cc... and Bcc...) or do not track this email. Do you want to continue?"
-                                    Dim result1 As DialogResult = System.Windows.Forms.MessageBox.Show(result, "Beltavo Warning", MessageBoxButtons.YesNo)
+                                    Dim warningResult As DialogResult = System.Windows.Forms.MessageBox.Show(result, "Beltavo Warning", MessageBoxButtons.YesNo)
                                     ' A YesNo box returns only Yes or No, and No stops the send
                                     ' and skips every service call below.
-                                    If result1 = DialogResult.Yes Then
+                                    If warningResult = DialogResult.Yes Then
                                         'Code for Yes
                                         Cancel = False
                                     End If
-                                    If result1 = DialogResult.No Then
+                                    If warningResult = DialogResult.No Then
                                         Cancel = True
                                     End If
                                 Else

@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Partial Public Class ThisAddIn
 
     Dim WithEvents explorers As Outlook.Explorers
-    Private _ribbon As RibbonSendQuiz
+    Private _ribbon As AddInRibbons
     Private _explorer As Outlook.Explorer
     Private _item As Outlook.MailItem
     Private _inspector As Outlook.Inspector
@@ -18,7 +18,7 @@ Partial Public Class ThisAddIn
     Dim flag_Credentials As Boolean
 
     Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
-        _ribbon = RibbonSendQuiz.Create()
+        _ribbon = AddInRibbons.Create()
         Return _ribbon
     End Function
 

@@ -58,7 +58,7 @@ Public Class WebServiceOperations
     ''' Returns the service's validation result for the credential, or Nothing when the service host
     ''' cannot be resolved.
     ''' </summary>
-    Shared Function loginValidationEamil(UserCredentialObj As UserCredential) As userValidation
+    Shared Function loginValidationEmail(UserCredentialObj As UserCredential) As userValidation
         Try
 
             Dim objService As New com.beltavo.SalesEnablement.SalesEnablement
@@ -126,14 +126,14 @@ Public Class WebServiceOperations
 
             Dim fs As New FileStream(strFilePath, IO.FileMode.Open, IO.FileAccess.Read)
             ' CInt throws OverflowException for files larger than Int32.MaxValue bytes.
-            Dim Str As Integer = CInt(fs.Length)
+            Dim intFileLength As Integer = CInt(fs.Length)
             ' VB array bounds are inclusive. A 1024-byte file gives Byte(1023), which has 1024
             ' elements. An empty file gives Byte(-1), a zero-length array.
-            Dim FilepathBin As Byte() = New Byte(Str - 1) {}
+            Dim fileBytes As Byte() = New Byte(intFileLength - 1) {}
 
-            fs.Read(FilepathBin, 0, Str)
+            fs.Read(fileBytes, 0, intFileLength)
             fs.Close()
-            Dim objResponseService As com.beltavo.SalesEnablement.ResponseService = objService.quickSalesCampaign(UserCredentialObj, QuickCampaignObj, FilepathBin)
+            Dim objResponseService As com.beltavo.SalesEnablement.ResponseService = objService.quickSalesCampaign(UserCredentialObj, QuickCampaignObj, fileBytes)
             If objResponseService.validRequest = True Then
 
                 flag = True

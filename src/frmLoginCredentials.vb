@@ -15,7 +15,7 @@ Public Class frmLoginCredentials
     Dim strToken As String = String.Empty
     Dim flag_TrackStatus As Boolean
     Dim flag_AccountExist As Boolean
-    Dim flag_Credetials As Boolean
+    Dim flag_Credentials As Boolean
 #End Region
 #Region "Constructor"
 
@@ -64,8 +64,8 @@ Public Class frmLoginCredentials
                 strUserID = Convert.ToString(txtUserName.Text).Trim
                 strPassword = String.Empty
             End If
-            flag_Credetials = False
-            If (CheckUIFieldData(flag_Credetials) = True) Then
+            flag_Credentials = False
+            If (CheckUIFieldData(flag_Credentials) = True) Then
                 ' The progress label is designed inside pnlPassword, which is hidden at this
                 ' point. It is moved to the visible panel so it can be seen.
                 lblProgressStatus.Parent = pnlUserName
@@ -76,7 +76,7 @@ Public Class frmLoginCredentials
                 ' Only the email is checked here, so no password is sent.
                 objusercredential.Password = String.Empty
 
-                objuservalidation = WebServiceOperations.loginValidationEamil(objusercredential)
+                objuservalidation = WebServiceOperations.loginValidationEmail(objusercredential)
 
                 lblProgressStatus.Visible = False
                 ' validationType is compared with enum names using "=", which ignores case under
@@ -129,9 +129,9 @@ Public Class frmLoginCredentials
     ''' The parameter hides the field of the same name. False checks the email and True checks the
     ''' password. On failure it shows a message, focuses the field and returns False.
     ''' </summary>
-    Private Function CheckUIFieldData(ByVal flag_Credetials As Object) As Boolean
+    Private Function CheckUIFieldData(ByVal flag_Credentials As Object) As Boolean
         Try
-            If (flag_Credetials = False) Then
+            If (flag_Credentials = False) Then
                 If (String.IsNullOrEmpty(strUserID)) Then
                     MessageBox.Show("Please enter user name.", My.Settings.strMessageCaption)
                     txtUserName.Text = String.Empty
@@ -242,8 +242,8 @@ Public Class frmLoginCredentials
         Dim strMessage As String = String.Empty
         Try
             strPassword = Convert.ToString(txtPassword.Text).Trim
-            flag_Credetials = True
-            If (CheckUIFieldData(flag_Credetials) = True) Then
+            flag_Credentials = True
+            If (CheckUIFieldData(flag_Credentials) = True) Then
                 'Show the status message
                 lblProgressStatus.Parent = pnlPassword
                 lblProgressStatus.Visible = True
@@ -259,23 +259,23 @@ Public Class frmLoginCredentials
                     If (String.Compare(strMessage, "Success") = 0) Then
 
                         'Save entered username and pwd in credential details
-                        Dim objCrendetialDetail As New UserRegistration
-                        Dim objEncyption As New EncryptionDecryption
+                        Dim objCredentialDetail As New UserRegistration
+                        Dim objEncryption As New EncryptionDecryption
                         ' From here on, strUserID and strPassword hold encrypted text. The form
                         ' closes right after saving, so they are not reused.
-                        strUserID = objEncyption.EncryptData(strUserID)
-                        strPassword = objEncyption.EncryptData(strPassword)
-                        strToken = objEncyption.EncryptData(strToken)
+                        strUserID = objEncryption.EncryptData(strUserID)
+                        strPassword = objEncryption.EncryptData(strPassword)
+                        strToken = objEncryption.EncryptData(strToken)
 
-                        objCrendetialDetail.UserID = strUserID
-                        objCrendetialDetail.Password = strPassword
-                        objCrendetialDetail.Token = strToken
+                        objCredentialDetail.UserID = strUserID
+                        objCredentialDetail.Password = strPassword
+                        objCredentialDetail.Token = strToken
                         ' expires_in is in seconds and "/" divides as Double, so 5400 gives 1.5
                         ' hours.
-                        objCrendetialDetail.Expiry = Date.Now.AddHours((response.expires_in) / 3600)
-                        objCrendetialDetail.TrackStatus = True
-                        objCrendetialDetail.WarnforRecipients = True
-                        Common.SaveCredentialDetails(objCrendetialDetail)
+                        objCredentialDetail.Expiry = Date.Now.AddHours((response.expires_in) / 3600)
+                        objCredentialDetail.TrackStatus = True
+                        objCredentialDetail.WarnforRecipients = True
+                        Common.SaveCredentialDetails(objCredentialDetail)
                         lblProgressStatus.Visible = False
                         strMessage = "You are now logged in."
                         MessageBox.Show(strMessage, My.Settings.strMessageCaption)

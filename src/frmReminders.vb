@@ -18,7 +18,7 @@ Public Class frmReminders
         End Try
     End Sub
 
-    Private Sub frmPushEmailtoCRM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmReminders_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             strEmailID = Common.getCurrentEmailSenderEmailID()
             txtEmailID.Text = strEmailID

@@ -66,13 +66,13 @@ Partial Public Class frmTrackFile
             AddHandler lblProgressStatus.VisibleChanged, AddressOf lblProgressStatus_VisibleChanged
 
             '********* Bind PDF location combo data *********'
-            Dim dictIsPodCast As New Dictionary(Of String, String)
+            Dim dictPDFLocation As New Dictionary(Of String, String)
             ' Other handlers test SelectedIndex 0 for My PC and 1 for PDF Library, not these keys,
             ' so the insertion order must stay as it is.
-            dictIsPodCast.Add("1", "My PC")
-            dictIsPodCast.Add("2", "PDF Library")
+            dictPDFLocation.Add("1", "My PC")
+            dictPDFLocation.Add("2", "PDF Library")
 
-            cmbPDFLocation.DataSource = New BindingSource(dictIsPodCast, Nothing)
+            cmbPDFLocation.DataSource = New BindingSource(dictPDFLocation, Nothing)
             cmbPDFLocation.ValueMember = "Key"
             cmbPDFLocation.DisplayMember = "Value"
             cmbPDFLocation.SelectedIndex = 0

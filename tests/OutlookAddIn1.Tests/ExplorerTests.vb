@@ -58,7 +58,7 @@ Public Class ExplorerTests
                    TestHost.Click(TestHost.Window.Ribbon, "btnCredentials")
                    Assert.Equal({"You are now logged in."}, UI.Messages)
                    Assert.Contains("Account created for " & email & ".", Service.Server.Stored)
-                   Assert.Equal("Valid", WebServiceOperations.loginValidationEamil(Credential(email, "")).validationType)
+                   Assert.Equal("Valid", WebServiceOperations.loginValidationEmail(Credential(email, "")).validationType)
                End Sub)
     End Sub
 

@@ -8,9 +8,9 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub EmailValidationTellsValidInvalidAndDisabled()
-        Assert.Equal("Valid", WebServiceOperations.loginValidationEamil(Credential("demo@example.com", "")).validationType)
-        Assert.Equal("Invalid", WebServiceOperations.loginValidationEamil(Credential("nobody@example.com", "")).validationType)
-        Dim disabled = WebServiceOperations.loginValidationEamil(Credential("closed@example.com", ""))
+        Assert.Equal("Valid", WebServiceOperations.loginValidationEmail(Credential("demo@example.com", "")).validationType)
+        Assert.Equal("Invalid", WebServiceOperations.loginValidationEmail(Credential("nobody@example.com", "")).validationType)
+        Dim disabled = WebServiceOperations.loginValidationEmail(Credential("closed@example.com", ""))
         Assert.Equal("Disabled", disabled.validationType)
         Assert.Contains("disabled", disabled.RequestMessage)
     End Sub
@@ -22,7 +22,7 @@ Public Class ServiceTests
         Assert.Equal("Success", created.message)
         Assert.False(String.IsNullOrEmpty(created.access_token))
         Assert.Equal(3600, created.expires_in)
-        Assert.Equal("Valid", WebServiceOperations.loginValidationEamil(Credential(email, "")).validationType)
+        Assert.Equal("Valid", WebServiceOperations.loginValidationEmail(Credential(email, "")).validationType)
 
         Dim wrong = WebServiceOperations.getLoginToken(email, "other-pass")
         Assert.NotEqual("Success", wrong.message)

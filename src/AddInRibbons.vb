@@ -5,13 +5,13 @@ Imports Microsoft.Office.Tools.Ribbon
 ''' each one by its ribbon type: RibbonMainMenu for the Explorer, RibbonMessageWriteMode for a mail
 ''' being written.
 ''' </summary>
-Public Class RibbonSendQuiz
+Public Class AddInRibbons
     Implements Microsoft.Office.Core.IRibbonExtensibility
 
     Private ReadOnly ribbons As New List(Of RibbonBase)
 
-    Public Shared Function Create() As RibbonSendQuiz
-        Dim objRibbon As New RibbonSendQuiz
+    Public Shared Function Create() As AddInRibbons
+        Dim objRibbon As New AddInRibbons
         objRibbon.ribbons.Add(New RibbonMainMenu())
         objRibbon.ribbons.Add(New RibbonMessageWriteMode())
         Return objRibbon
