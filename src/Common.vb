@@ -40,7 +40,6 @@ Friend NotInheritable Class Common
     Public Shared Function getApplicationVersion() As String
         Dim strVersion As String = String.Empty
         Try
-            strVersion = Convert.ToString(My.Application.Info.Version).Trim
             strVersion = Convert.ToString(My.Application.Info.Version.Major).Trim + "." + Convert.ToString(My.Application.Info.Version.Revision).Trim
             Return strVersion
         Catch exception As System.Exception
@@ -51,7 +50,6 @@ Friend NotInheritable Class Common
     Public Shared Function getApplicationCurrentVersion() As String
         Dim strVersion As String = String.Empty
         Try
-            strVersion = Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.ToString
             strVersion = Convert.ToString(Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Major).Trim + "." + Convert.ToString(Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.Revision).Trim
             Return strVersion
         Catch exception As System.Exception
@@ -112,9 +110,7 @@ Friend NotInheritable Class Common
 
     Public Shared Function GetFilePath() As String
         Dim strPath As String = String.Empty
-        Dim strFolder As String = String.Empty
         Dim strFileName As String = String.Empty
-        Dim strFileSavePath As String = String.Empty
         Try
             strPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\Beltavo Outlook\"
             strFileName = "BeltavoSRC.xml"
@@ -226,15 +222,12 @@ Friend NotInheritable Class Common
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function getCurrentUserEmailID() As String
-        Dim objInspector As Outlook.Inspector = Nothing
-        Dim objMailItem As Outlook.MailItem = Nothing
         Dim objOutlookApp As Outlook.Application = Nothing
         Dim objNameSpace As Outlook.NameSpace = Nothing
         Dim currentUserEmailID As String = String.Empty
 
         Try
             objOutlookApp = Globals.ThisAddIn.Application
-            objInspector = objOutlookApp.ActiveInspector
             objNameSpace = objOutlookApp.Session
             currentUserEmailID = objNameSpace.CurrentUser.AddressEntry.Address
 
@@ -250,15 +243,12 @@ Friend NotInheritable Class Common
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function getCurrentEmailSenderEmailID() As String
-        Dim objInspector As Outlook.Inspector = Nothing
         Dim objMailItem As Outlook.MailItem = Nothing
         Dim objOutlookApp As Outlook.Application = Nothing
-        Dim objNameSpace As Outlook.NameSpace = Nothing
         Dim currentUserEmailID As String = String.Empty
 
         Try
             objOutlookApp = Globals.ThisAddIn.Application
-            objNameSpace = objOutlookApp.Session
             If objOutlookApp.ActiveExplorer().Selection.Count > 0 Then
                 If TypeOf (objOutlookApp.ActiveExplorer().Selection(1)) Is Outlook.MailItem Then
                     objMailItem = TryCast(objOutlookApp.ActiveExplorer().Selection(1), Outlook.MailItem)
@@ -384,15 +374,12 @@ Friend NotInheritable Class Common
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function getCurrentEmailBody() As String
-        Dim objInspector As Outlook.Inspector = Nothing
         Dim objMailItem As Outlook.MailItem = Nothing
         Dim objOutlookApp As Outlook.Application = Nothing
-        Dim objNameSpace As Outlook.NameSpace = Nothing
         Dim emailBody As String = String.Empty
 
         Try
             objOutlookApp = Globals.ThisAddIn.Application
-            objNameSpace = objOutlookApp.Session
             If objOutlookApp.ActiveExplorer().Selection.Count > 0 Then
                 If TypeOf (objOutlookApp.ActiveExplorer().Selection(1)) Is Outlook.MailItem Then
                     objMailItem = TryCast(objOutlookApp.ActiveExplorer().Selection(1), Outlook.MailItem)
@@ -423,10 +410,10 @@ Friend NotInheritable Class Common
             Dim strFilePath As String = GetFilePath()
             If File.Exists(strFilePath) Then
                 objUserRegistration = objXMLFileStorage.ReadFromXMLFile(strFilePath, objType)
-                strToken = Convert.ToString(objUserRegistration.Token).Trim
+                strToken = objUserRegistration.Token.Trim
 
                 'Check if the Token is Expired and Get a new token
-                tokenExpiry = Convert.ToDateTime(objUserRegistration.Expiry)
+                tokenExpiry = objUserRegistration.Expiry
                 If Date.Compare(tokenExpiry, DateTime.Now()) < 0 Or isTokenExpired = True Then
                     Dim ed As New EncryptionDecryption
                     Dim tokenResp As RestTokenResponse

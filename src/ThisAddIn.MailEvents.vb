@@ -58,8 +58,7 @@ Partial Public NotInheritable Class ThisAddIn
         ' Runs for every item Outlook loads, so the shared flags follow the settings in force at
         ' the last load. The send handler reads only these flags.
         Try
-            Dim apps As AppSettings = New AppSettings()
-            apps = Common.getApplicationSettings()
+            Dim apps As AppSettings = Common.getApplicationSettings()
             Common.EnableTrackStatus = apps.TrackStatus
             Common.EnableTrackCRM = apps.PushToCRM
         Catch ex As Exception
@@ -79,11 +78,7 @@ Partial Public NotInheritable Class ThisAddIn
         ' shown as a message.
         Dim bClientSide As Boolean
         Dim lstRecipient As List(Of KeyValuePair(Of String, String)) = New List(Of KeyValuePair(Of String, String))
-        Dim myApp As Outlook.Application = Nothing
-        Dim olNameSpace As Outlook.NameSpace = Nothing
-        Dim olInspector As Outlook.Inspector = Nothing
         Dim mailItemCurrent As Outlook.MailItem = Nothing
-        Dim lstEmailIDs As List(Of String) = New List(Of String)
         Dim strExternalEmailId As String = String.Empty
         Dim strEmailAddress As String = String.Empty
         Dim result As String = String.Empty
@@ -120,12 +115,6 @@ Partial Public NotInheritable Class ThisAddIn
                     ' unavailable, neither tracking nor the CRM push runs, and Cancel is left as
                     ' Outlook passed it.
                     If Common.GetCredentialDetails(strUserID, strPassword) Then
-                        myApp = mailItemCurrent.Application
-
-                        olNameSpace = myApp.Session
-
-                        olInspector = myApp.ActiveInspector()
-
                         'This forces the MailItem to save so we get a valid EntryID
                         mailItemCurrent.Save()
 
@@ -148,8 +137,7 @@ Partial Public NotInheritable Class ThisAddIn
                         ' WarnforRecipients is set. In every other case the send goes ahead.
                         If lstRecipient.Count > 1 Then
                             If Common.EnableTrackStatus Then
-                                Dim apps As AppSettings = New AppSettings()
-                                apps = Common.getApplicationSettings()
+                                Dim apps As AppSettings = Common.getApplicationSettings()
                                 If apps.WarnforRecipients Then
                                     result = "If you send a tracked email to multiple recipients, all activity will be aggregated under the first address in the To... box. To avoid this scenario, please limit the email to a single address (including Cc... and Bcc...) or do not track this email. Do you want to continue?"
                                     Dim warningResult As DialogResult = System.Windows.Forms.MessageBox.Show(result, "Beltavo Warning", MessageBoxButtons.YesNo)

@@ -75,9 +75,7 @@ Partial Public Class ThisAddIn
     ''' <param name="Explorer"></param>
     Private Sub explorers_NewExplorer(ByVal Explorer As Outlook.Explorer) Handles explorers.NewExplorer
         Try
-            Dim explInactiveExplorer As Outlook.Folder
             _explorer = Explorer
-            explInactiveExplorer = _explorer.CurrentFolder
         Catch ex As Exception
             Throw
         End Try

@@ -386,9 +386,9 @@ Public Class WebServiceOperations
 
             ' The outputs are assigned only after the service call succeeds. When offline they
             ' keep the caller's values.
-            strMessage = Convert.ToString(objMarketingAutomation.Message).Trim
-            strTitle = Convert.ToString(objMarketingAutomation.ConnectorName).Trim
-            strListSelect = Convert.ToString(objMarketingAutomation.ListSelect).Trim
+            strMessage = objMarketingAutomation.Message.Trim
+            strTitle = objMarketingAutomation.ConnectorName.Trim
+            strListSelect = objMarketingAutomation.ListSelect.Trim
 
             If objMarketingAutomation.maList IsNot Nothing Then
 
@@ -423,8 +423,6 @@ Public Class WebServiceOperations
     ''' credential here.
     ''' </summary>
     Shared Function insertMap(userName As String, password As String, ListID As String, ListName As String, strEmailID As String) As String
-
-        Dim strMessage As String = String.Empty
 
         Try
 
@@ -666,7 +664,7 @@ Public Class WebServiceOperations
 
             objEmailTemplateMergeResult = objService.getEmailTemplatesMerge(UserCredentialObj, EmailObj)
 
-            strMessage = Convert.ToString(objEmailTemplateMergeResult.TemplateBody).Trim
+            strMessage = objEmailTemplateMergeResult.TemplateBody.Trim
 
             Return strMessage
 

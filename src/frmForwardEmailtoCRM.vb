@@ -63,9 +63,7 @@ Public Class frmForwardEmailtoCRM
     ''' <param name="e">Any</param>
     ''' <remarks></remarks>
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
-        Dim [nameSpace] As Microsoft.Office.Interop.Outlook.NameSpace = Nothing
         Dim outApplication As Microsoft.Office.Interop.Outlook.Application = Nothing
-        Dim selObject As Microsoft.Office.Interop.Outlook.Inspector = Nothing
         Dim email As Microsoft.Office.Interop.Outlook.MailItem = Nothing
         Dim strEntryID As String = String.Empty
         Dim strSubject As String = String.Empty
@@ -86,10 +84,9 @@ Public Class frmForwardEmailtoCRM
             ' Credentials are read after the login dialog closes, so values entered there are
             ' used; a False result ends the send with no further message.
             If Common.GetCredentialDetails(strUserID, strPassword) = False Then Exit Sub
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim()
+            strEmailID = txtEmailID.Text.Trim()
             outApplication = Globals.ThisAddIn.Application
-            [nameSpace] = outApplication.Session
-            strMessageBody = Convert.ToString(txtMailBody.Text).Trim()
+            strMessageBody = txtMailBody.Text.Trim()
             ' Only the first selected item is used. If nothing is selected, or it is not a
             ' MailItem, entry ID and subject stay empty and the activity is still sent.
             If outApplication.ActiveExplorer().Selection.Count > 0 Then
@@ -159,7 +156,7 @@ Public Class frmForwardEmailtoCRM
     ''' <remarks></remarks>
     Private Function ValidateUIFieldData() As Boolean
         Try
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim()
+            strEmailID = txtEmailID.Text.Trim()
             ' Whitespace-only input counts as empty and is cleared from the box.
             If (String.IsNullOrEmpty(strEmailID)) Then
                 MessageBox.Show("Please enter email address.", My.MySettings.Default.strMessageCaption)

@@ -59,11 +59,11 @@ Public Class frmLead
             If Common.GetCredentialDetails(strUserID, strPassword) Then
                 ' Values are trimmed before validation, so a field holding only spaces counts as
                 ' empty.
-                strFirstName = Convert.ToString(txtFirstName.Text).Trim
-                strLastName = Convert.ToString(txtLastName.Text).Trim
-                strEmailID = Convert.ToString(txtEmailID.Text).Trim
-                strCompanyName = Convert.ToString(txtCompanyName.Text).Trim
-                strPhoneNo = Convert.ToString(txtPhoneNo.Text).Trim
+                strFirstName = txtFirstName.Text.Trim
+                strLastName = txtLastName.Text.Trim
+                strEmailID = txtEmailID.Text.Trim
+                strCompanyName = txtCompanyName.Text.Trim
+                strPhoneNo = txtPhoneNo.Text.Trim
 
                 'Checked lead form field value
                 Dim UIFieldValueResult As Boolean

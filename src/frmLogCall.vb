@@ -31,9 +31,7 @@ Public Class frmLogCall
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
-        Dim objInspector As Outlook.Inspector = Nothing
         Dim objOutlookApplication As Outlook.Application = Nothing
-        Dim objNameSpace As Outlook.NameSpace = Nothing
         Dim objActiveMailItem As Outlook.MailItem = Nothing
         Dim strEntryID As String = String.Empty
         Dim strSubject As String = String.Empty
@@ -54,10 +52,9 @@ Public Class frmLogCall
             ' AndAlso keeps the order: stored credentials are read only after the email field
             ' passes validation. If either check fails, nothing is sent and the form stays open.
             If ValidateUIFieldData() AndAlso GetCredentialDetails(strUserID, strPassword) Then ' if all the UI text field data is validated as given format then go ahead or else prompt user to enter data
-                strEmailID = Convert.ToString(Me.txtEmailID.Text).Trim()
+                strEmailID = Me.txtEmailID.Text.Trim()
                 objOutlookApplication = Globals.ThisAddIn.Application
-                objNameSpace = objOutlookApplication.Session ' MAPI NameSpace
-                strBody = Convert.ToString(Me.txtMailBody.Text).Trim()
+                strBody = Me.txtMailBody.Text.Trim()
                 ' Outlook collections are 1-based, so Item(1) is the first selected item. Only
                 ' that item is used, and if it is not a mail item the subject and entry ID are
                 ' sent empty.
@@ -105,7 +102,7 @@ Public Class frmLogCall
     Private Function ValidateUIFieldData() As Boolean
         Try
             'validate text fields only when log call form button is clicked
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim()
+            strEmailID = txtEmailID.Text.Trim()
             'validate email address
             If String.IsNullOrEmpty(strEmailID) Then
                 MessageBox.Show("Please enter email address.", My.Settings.strMessageCaption)

@@ -44,7 +44,7 @@ Public Class frmLoginCredentials
                 strUserID = String.Empty
                 strPassword = String.Empty
             End If
-            txtUserName.Text = Convert.ToString(strUserID).Trim
+            txtUserName.Text = strUserID.Trim
             txtUserName.Focus()
         Catch ex As Exception
             MessageBox.Show(ex.Message, My.Settings.strErrorMessageCaption)
@@ -58,10 +58,10 @@ Public Class frmLoginCredentials
 
             ' String.Compare is case-sensitive. Any change to the email, even in case only, drops
             ' the password loaded from the saved credentials.
-            If String.Compare(strUserID, Convert.ToString(txtUserName.Text).Trim) = 0 Then
-                strUserID = Convert.ToString(txtUserName.Text).Trim
+            If String.Compare(strUserID, txtUserName.Text.Trim) = 0 Then
+                strUserID = txtUserName.Text.Trim
             Else
-                strUserID = Convert.ToString(txtUserName.Text).Trim
+                strUserID = txtUserName.Text.Trim
                 strPassword = String.Empty
             End If
             flag_Credentials = False
@@ -241,7 +241,7 @@ Public Class frmLoginCredentials
         Dim response As com.beltavo.SalesEnablement.RestTokenResponse
         Dim strMessage As String = String.Empty
         Try
-            strPassword = Convert.ToString(txtPassword.Text).Trim
+            strPassword = txtPassword.Text.Trim
             flag_Credentials = True
             If (CheckUIFieldData(flag_Credentials) = True) Then
                 'Show the status message

@@ -65,10 +65,10 @@ Public Class frmMarketingAutomation
                 ' Convert.ToString turns a Nothing value into an empty string, so Trim cannot fail
                 ' when nothing is selected.
                 strID = Convert.ToString(cmbSelectNurture.SelectedValue).Trim
-                strName = Convert.ToString(cmbSelectNurture.Text).Trim
+                strName = cmbSelectNurture.Text.Trim
                 ' The field is overwritten with the user's edited, trimmed text, and validation
                 ' checks this value rather than the textbox.
-                strEmailID = Convert.ToString(txtEmailID.Text).Trim
+                strEmailID = txtEmailID.Text.Trim
 
                 '' validations for entered data on UI
                 Dim bIsValidateField As Boolean = ValidateUIFieldData()

@@ -31,9 +31,7 @@ Public Class frmReminders
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSend.Click
-        Dim sender1 As Outlook.NameSpace = Nothing
         Dim objApplication As Outlook.Application = Nothing
-        Dim objInspector As Outlook.Inspector = Nothing
         Dim strEmailBody As String = String.Empty
         Dim strSenderEmailEntryID As String = String.Empty
         Dim objSenderEmail As Outlook.MailItem = Nothing
@@ -54,11 +52,10 @@ Public Class frmReminders
             End If
             ' ValidateUIFieldData reads the strEmailID field, so it must be assigned before that
             ' call.
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            strEmailID = txtEmailID.Text.Trim
             If ValidateUIFieldData() Then
                 If Common.GetCredentialDetails(strUserID, strPassword) Then
                     objApplication = Globals.ThisAddIn.Application
-                    sender1 = objApplication.Session
 
                     'Getting current active E-mail
                     If objApplication.ActiveExplorer().Selection.Count > 0 Then
@@ -71,7 +68,7 @@ Public Class frmReminders
                             strEmailBody = objSenderEmail.Body
                         End If
                     End If
-                    strMessagetoSend = Convert.ToString(txtNote.Text).Trim
+                    strMessagetoSend = txtNote.Text.Trim
                     ' The picker value carries no zone, so the zone travels separately in
                     ' RegionsTimeZonesId.
                     dtMyReminder = dtPicker.Value
@@ -188,7 +185,6 @@ Public Class frmReminders
                 Dim objCredential As com.beltavo.SalesEnablement.UserCredential = New com.beltavo.SalesEnablement.UserCredential()
                 objCredential.UserName = strUserID
                 objCredential.Password = strPassword
-                Dim strSelectedValue As Integer = 0
                 Dim selectedItem As KeyValuePair(Of String, String) = New KeyValuePair(Of String, String)(String.Empty, String.Empty)
                 strTimeZoneList = WebServiceOperations.getTimeZones(objCredential, selectedItem)
 

@@ -72,7 +72,7 @@ Public Class frmSettings
                 strPassword = String.Empty
             End If
 
-            If Not ((Convert.ToString(strUserID)).Trim = String.Empty) And Not ((Convert.ToString(strPassword)).Trim = String.Empty) Then
+            If Not (strUserID.Trim = String.Empty) And Not (strPassword.Trim = String.Empty) Then
 
                 Dim AppSettingsItem As New AppSettings
                 AppSettingsItem = Common.getApplicationSettings()
@@ -132,7 +132,7 @@ Public Class frmSettings
                 strPassword = String.Empty
             End If
 
-            If Not ((Convert.ToString(strUserID)).Trim = String.Empty) And Not ((Convert.ToString(strPassword)).Trim = String.Empty) Then
+            If Not (strUserID.Trim = String.Empty) And Not (strPassword.Trim = String.Empty) Then
 
                 ' The label's VisibleChanged handler calls Refresh so the status paints before the
                 ' login call blocks the UI thread.

@@ -74,7 +74,7 @@ Public Class frmTemplate
 
     Private Function ValidateUIFieldData() As Boolean
         Try
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim()
+            strEmailID = txtEmailID.Text.Trim()
             ' Index 0 is the blank entry, so both it and no selection count as no template.
             If cmbTemplate.SelectedIndex <= 0 Then
                 MessageBox.Show("Please select template.", My.Settings.strMessageCaption)

@@ -120,17 +120,17 @@ Partial Public Class frmTrackFile
                 frmLogin.Dispose()
             End If
 
-            strTexttoDisplay = Convert.ToString(txtTexttoDisplay.Text).Trim
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            strTexttoDisplay = txtTexttoDisplay.Text.Trim
+            strEmailID = txtEmailID.Text.Trim
             flag_AllowDownload = chkAllowDownload.Checked
             If cmbPDFLocation.SelectedIndex = 0 Then
-                strFilePath = Convert.ToString(txtFilePath.Text).Trim
+                strFilePath = txtFilePath.Text.Trim
                 strFileName = Path.GetFileName(strFilePath)
                 strFileExtension = Path.GetExtension(strFilePath)
-                strAssetName = Convert.ToString(txtDocumentName.Text).Trim
+                strAssetName = txtDocumentName.Text.Trim
             Else
                 strAssetID = Convert.ToString(cmbAsset.SelectedValue).Trim
-                strAssetName = Convert.ToString(cmbAsset.Text).Trim
+                strAssetName = cmbAsset.Text.Trim
             End If
 
             If CheckUIFieldData() AndAlso GetCredentialDetails(strUserID, strPassword) Then

@@ -52,9 +52,9 @@ Public Class frmTrackLink
                 objfrmLoginCredentials.Dispose()
             End If
 
-            strTextToDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim
-            strDestinationURL = Convert.ToString(txtURL.Text).Trim
+            strTextToDisplay = txtTextToDisplay.Text.Trim
+            strEmailID = txtEmailID.Text.Trim
+            strDestinationURL = txtURL.Text.Trim
 
             If ValidateUIFieldData() AndAlso CheckURLParameter() AndAlso Common.GetCredentialDetails(strUserID, strPassword) Then
                 Dim objMailItem As Microsoft.Office.Interop.Outlook.MailItem = Globals.ThisAddIn.Application.ActiveInspector().CurrentItem

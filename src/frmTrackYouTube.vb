@@ -90,14 +90,14 @@ Public Class frmTrackYouTube
                 frm.Dispose()
             End If
 
-            strTexttoDisplay = Convert.ToString(txtTextToDisplay.Text).Trim
-            strEmailID = Convert.ToString(txtEmailID.Text).Trim
+            strTexttoDisplay = txtTextToDisplay.Text.Trim
+            strEmailID = txtEmailID.Text.Trim
             If cmbYouTubeLocation.SelectedIndex = 0 Then
-                strURL = Convert.ToString(txtURL.Text).Trim
-                strAssetName = Convert.ToString(txtVideoName.Text).Trim
+                strURL = txtURL.Text.Trim
+                strAssetName = txtVideoName.Text.Trim
             Else
                 strAssetID = Convert.ToString(cmbAsset.SelectedValue).Trim
-                strAssetName = Convert.ToString(cmbAsset.Text).Trim
+                strAssetName = cmbAsset.Text.Trim
             End If
 
             If CheckUIFieldData() AndAlso GetCredentialDetails(strUserID, strPassword) Then
