@@ -33,7 +33,7 @@ Public Class frmLoginCredentials
 #End Region
 #Region "Form Events"
 
-    Private Sub frmCredentials_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLoginCredentials_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             If (Common.CheckCredentialDetails()) Then
                 If (Common.GetCredentialDetails(strUserID, strPassword) = False) Then

@@ -191,8 +191,8 @@ Partial Public Class frmTrackFile
 
             ' FileOk fires only when the user accepts a file, so cancelling the dialog keeps the
             ' previous path and fields.
-            txtFilePath.Text = CType(openFileDialog.FileName, String).Trim()
-            strFilePath = CType(openFileDialog.FileName, String).Trim()
+            txtFilePath.Text = openFileDialog.FileName.Trim()
+            strFilePath = openFileDialog.FileName.Trim()
             strFileName = Path.GetFileName(strFilePath)
             strFileExtension = Path.GetExtension(strFilePath)
 
